@@ -45,7 +45,7 @@ Public Class frmSiteManager
         frmMain.txtLogin.Text = txtUser.Text
         frmMain.txtPass.Text = txtPass.Text
         frmMain.txtPort.Text = txtPort.Text
-        frmMain.btnConnect.PerformClick()
+        frmMain.btnConnect_Click(btnConnect, e)
         Me.Close()
     End Sub
 #End Region

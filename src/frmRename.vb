@@ -1,0 +1,15 @@
+Public Class frmRename
+
+    Private Sub frmRename_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        lblOldName.Text = frmMain.listRemote.SelectedItems.Item(0).Text
+        txtNewName.Text = lblOldName.Text
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        ' Bare names are resolved in the server's working directory, which frmMain keeps in step
+        ' with pth.
+        frmMain.FtpConnection1.RenameFile(lblOldName.Text, txtNewName.Text)
+        Me.Close()
+    End Sub
+
+End Class
