@@ -34,7 +34,12 @@ Public Class FTPConnection
     Public Property ConnectMode As FTPConnectMode = FTPConnectMode.PASV
 
     Public Sub Connect()
-        If client IsNot Nothing Then client.Dispose()
+        ' A new session replaces the last one, whose socket is dropped without waiting on a reply
+        ' to QUIT from a server that may be gone.
+        If client IsNot Nothing Then
+            client.Config.DisconnectWithQuit = False
+            client.Dispose()
+        End If
         client = New FtpClient(ServerAddress, UserName, Password, ServerPort)
         client.Config.ConnectTimeout = Timeout
         client.Config.ReadTimeout = Timeout

@@ -51,16 +51,18 @@ Public Class RemotePaneTests
 
     <Fact>
     Public Sub UploadsTheSelectedLocalFileIntoTheCurrentRemoteFolder()
-        Directory.CreateDirectory(Path.Combine(FtpRoot, name))
+        Directory.CreateDirectory(Path.Combine(FtpRoot, name, "sub"))
         Dim dir = NewFolder()
         File.WriteAllText(Path.Combine(dir, "up.txt"), "data")
         Browse(form, dir)
         Connect(form)
         DoubleClick(form.listRemote, name)
+        DoubleClick(form.listRemote, "sub")
+        DoubleClick(form.listRemote, "Up")
         Pick(form.listLocal, "up.txt")
         form.btnUpload.PerformClick()
         Assert.Equal("data", File.ReadAllText(Path.Combine(FtpRoot, name, "up.txt")))
-        Assert.Equal({"Up", "up.txt"}, Names(form.listRemote))
+        Assert.Equal({"Up", "sub", "up.txt"}, Names(form.listRemote))
     End Sub
 
     <Fact>
