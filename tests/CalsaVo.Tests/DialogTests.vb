@@ -4,8 +4,6 @@ Imports CalsaVo
 Public Class DialogTests
     Inherits FormTest
 
-    Private ReadOnly name As String = "t" & Guid.NewGuid().ToString("N").Substring(0, 8)
-
     <Fact>
     Public Sub NewDirectoryIsMadeInTheCurrentRemoteFolder()
         Directory.CreateDirectory(Path.Combine(FtpRoot, name))

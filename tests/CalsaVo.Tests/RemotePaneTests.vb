@@ -3,9 +3,6 @@ Imports System.IO
 Public Class RemotePaneTests
     Inherits FormTest
 
-    ' A name of its own in the server's root for each test, as the tests share one server.
-    Private ReadOnly name As String = "t" & Guid.NewGuid().ToString("N").Substring(0, 8)
-
     <Fact>
     Public Sub ConnectListsUpThenFoldersThenFiles()
         Directory.CreateDirectory(Path.Combine(FtpRoot, name & "-dir"))
