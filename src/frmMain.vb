@@ -135,7 +135,7 @@ Public Class frmMain
             For i = 1 To Me.ListBox1.Items.Count
                 ListBox1.SelectedIndex = i - 1
                 Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(",")
+                Dim q() As String = r.Split(vbNullChar)
                 listRemote.Items.Add(q(0))
                 listRemote.Items(i).ImageKey = "folder"
             Next
@@ -147,14 +147,15 @@ Public Class frmMain
                 ListBox1.Items.Clear()
                 For Each fi As EnterpriseDT.Net.Ftp.FTPFile In FtpConnection1.GetFileInfos(pth)
                     If fi.Dir = False Then
-                        ListBox1.Items.Add(fi.Name & "," & fi.Size & "," & fi.LastModified & "," & fi.Permissions & "," & fi.Owner)
+                        ' NUL separates the fields, as no file name can hold one.
+                        ListBox1.Items.Add(fi.Name & vbNullChar & fi.Size & vbNullChar & fi.LastModified & vbNullChar & fi.Permissions & vbNullChar & fi.Owner)
                     End If
                 Next
 
                 For i = 0 To Me.ListBox1.Items.Count - 1
                     ListBox1.SelectedIndex = i
                     Dim r As String = (ListBox1.SelectedItem.ToString)
-                    Dim q() As String = r.Split(",")
+                    Dim q() As String = r.Split(vbNullChar)
                     listRemote.Items.Add(q(0))
                     listRemote.Items.Item(i + ic).SubItems.Add(q(1))
                     listRemote.Items.Item(i + ic).SubItems.Add(q(2))
@@ -162,7 +163,8 @@ Public Class frmMain
                     listRemote.Items.Item(i + ic).SubItems.Add(q(4))
                     listRemote.Items.Item(i + ic).ImageKey = "doc"
                 Next
-            Catch
+            Catch ex As System.Exception
+                MessageBox.Show(Me, ex.Message, "FTP Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
 
             Label5.Visible = False
@@ -186,7 +188,15 @@ Public Class frmMain
             If listLocal.SelectedItems.Item(0).ImageIndex = 2 Then 'file
                 Exit Sub
             End If
-            loadLocalDirectory(listLocal.SelectedItems.Item(0).Text)
+            Dim oldDirectory As String = CurrentLocalDirectory
+            Try
+                loadLocalDirectory(listLocal.SelectedItems.Item(0).Text)
+            Catch ex As System.Exception
+                ' A folder that cannot be read leaves the pane on the folder it came from.
+                MessageBox.Show(ex.Message)
+                CurrentLocalDirectory = oldDirectory
+                loadLocalDirectory(String.Empty)
+            End Try
         End If
     End Sub
 
@@ -201,9 +211,10 @@ Public Class frmMain
                 Exit Sub
             End If
             If listLocal.Items.Item(e.Item).ImageIndex = 0 Then 'folder
-                ' "New Folder" is the placeholder text added by localNewDirectoryMenuItem_Click.
-                ' It marks a create; any other folder text is a rename of an existing directory.
-                If listLocal.Items.Item(e.Item).Text = "New Folder" Then
+                ' The "New Folder" tag is set only on the placeholder row added by
+                ' localNewDirectoryMenuItem_Click. It marks a create; any other folder is a rename of
+                ' an existing directory, even one named "New Folder".
+                If listLocal.Items.Item(e.Item).Tag = "New Folder" Then
                     Try
                         If Directory.Exists(CurrentLocalDirectory & e.Label) = False Then
                             Directory.CreateDirectory(CurrentLocalDirectory & e.Label)
@@ -251,6 +262,7 @@ Public Class frmMain
         Dim lvi As ListViewItem = listLocal.Items.Add("New Folder")
         ' ImageIndex 0 sends the edit to the folder branch of listLocal_AfterLabelEdit.
         lvi.ImageIndex = 0
+        lvi.Tag = "New Folder"
         lvi.BeginEdit()
     End Sub
 
@@ -284,8 +296,8 @@ Public Class frmMain
                 Else 'file
                     File.Delete(targetPath)
                 End If
-            Catch exc As System.Net.WebException
-                MessageBox.Show("Web error:" & exc.Message)
+            Catch exc As System.Exception
+                MessageBox.Show(exc.Message)
                 Exit Sub
             End Try
             loadLocalDirectory(String.Empty)
@@ -328,8 +340,11 @@ Public Class frmMain
             If listRemote.SelectedItems.Item(0).Text = "Up" Then
                 ' pth always ends in "/". Two cuts drop the last segment, for example "/a/b/" to
                 ' "/a/b" to "/a/". This keeps pth in step with the server's working directory.
-                pth = pth.Substring(0, pth.LastIndexOf("/"))
-                pth = pth.Substring(0, pth.LastIndexOf("/") + 1)
+                ' At the root pth stays "/".
+                If pth.Length > 1 Then
+                    pth = pth.Substring(0, pth.LastIndexOf("/"))
+                    pth = pth.Substring(0, pth.LastIndexOf("/") + 1)
+                End If
                 FtpConnection1.ChangeWorkingDirectoryUp()
             Else
                 ' Remote folder paths end in "/" so that later names can be appended directly.
@@ -354,7 +369,7 @@ Public Class frmMain
             For i = 1 To Me.ListBox1.Items.Count
                 ListBox1.SelectedIndex = i - 1
                 Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(",")
+                Dim q() As String = r.Split(vbNullChar)
                 listRemote.Items.Add(q(0))
                 listRemote.Items(i).ImageKey = "folder"
             Next
@@ -362,14 +377,14 @@ Public Class frmMain
             ListBox1.Items.Clear()
             For Each fi As EnterpriseDT.Net.Ftp.FTPFile In FtpConnection1.GetFileInfos(pth)
                 If fi.Dir = False Then
-                    ListBox1.Items.Add(fi.Name & "," & fi.Size & "," & fi.LastModified & "," & fi.Permissions & "," & fi.Owner)
+                    ListBox1.Items.Add(fi.Name & vbNullChar & fi.Size & vbNullChar & fi.LastModified & vbNullChar & fi.Permissions & vbNullChar & fi.Owner)
                 End If
             Next
 
             For i = 0 To Me.ListBox1.Items.Count - 1
                 ListBox1.SelectedIndex = i
                 Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(",")
+                Dim q() As String = r.Split(vbNullChar)
                 listRemote.Items.Add(q(0))
                 listRemote.Items.Item(i + ic).SubItems.Add(q(1))
                 listRemote.Items.Item(i + ic).SubItems.Add(q(2))
@@ -388,9 +403,13 @@ Public Class frmMain
         Me.Cursor = Cursors.WaitCursor
         ' The remote target is a bare file name, so it lands in the server's current working
         ' directory. The double-click handler keeps that directory in step with pth.
-        FtpConnection1.UploadFile(CurrentLocalDirectory & listLocal.SelectedItems.Item(0).Text, listLocal.SelectedItems.Item(0).Text)
-        ' PerformClick reuses the remote refresh handler instead of repeating the listing code.
-        remoteRefreshMenuItem.PerformClick()
+        Try
+            FtpConnection1.UploadFile(CurrentLocalDirectory & listLocal.SelectedItems.Item(0).Text, listLocal.SelectedItems.Item(0).Text)
+            ' PerformClick reuses the remote refresh handler instead of repeating the listing code.
+            remoteRefreshMenuItem.PerformClick()
+        Catch ex As System.Exception
+            MessageBox.Show(Me, ex.Message, "FTP Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -404,19 +423,23 @@ Public Class frmMain
 
     Private Sub btnDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDownload.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim remoteName As String = listRemote.SelectedItems.Item(0).Text
-        ' GetFullPath resolves any ".." in the remote name before the containment check, so the
-        ' check sees the real target.
-        Dim localPath As String = Path.GetFullPath(CurrentLocalDirectory & remoteName)
-        If Not IsInsideCurrentLocalDirectory(localPath) Then
-            Me.Cursor = Cursors.Default
-            MessageBox.Show("Download failed.")
-            Exit Sub
-        End If
-        ' The remote path is built from pth, so it does not depend on the server's working
-        ' directory.
-        FtpConnection1.DownloadFile(localPath, pth & remoteName)
-        localRefreshMenuItem.PerformClick()
+        Try
+            Dim remoteName As String = listRemote.SelectedItems.Item(0).Text
+            ' GetFullPath resolves any ".." in the remote name before the containment check, so the
+            ' check sees the real target.
+            Dim localPath As String = Path.GetFullPath(CurrentLocalDirectory & remoteName)
+            If Not IsInsideCurrentLocalDirectory(localPath) Then
+                Me.Cursor = Cursors.Default
+                MessageBox.Show("Download failed.")
+                Exit Sub
+            End If
+            ' The remote path is built from pth, so it does not depend on the server's working
+            ' directory.
+            FtpConnection1.DownloadFile(localPath, pth & remoteName)
+            localRefreshMenuItem.PerformClick()
+        Catch ex As System.Exception
+            MessageBox.Show(Me, ex.Message, "FTP Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -429,6 +452,9 @@ Public Class frmMain
     End Sub
 
     Private Sub remoteRenameMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles remoteRenameMenuItem.Click
+        If listRemote.SelectedItems.Count = 0 Then
+            Exit Sub
+        End If
         frmRename.ShowDialog()
         Me.Cursor = Cursors.WaitCursor
         remoteRefreshMenuItem.PerformClick()
@@ -436,15 +462,22 @@ Public Class frmMain
     End Sub
 
     Private Sub remoteDeleteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles remoteDeleteMenuItem.Click
+        If listRemote.SelectedItems.Count = 0 Then
+            Exit Sub
+        End If
         If MessageBox.Show("Are you sure you want to delete " & listRemote.SelectedItems.Item(0).Text & "?", "Delete?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Me.Cursor = Cursors.WaitCursor
             ' The delete kind is chosen from the ImageKey set during listing. The Up row has
             ' neither key, so nothing is deleted for it.
-            If listRemote.SelectedItems.Item(0).ImageKey = "folder" Then
-                FtpConnection1.DeleteDirectory(pth & listRemote.SelectedItems.Item(0).Text)
-            ElseIf listRemote.SelectedItems.Item(0).ImageKey = "doc" Then
-                FtpConnection1.DeleteFile(pth & listRemote.SelectedItems.Item(0).Text)
-            End If
+            Try
+                If listRemote.SelectedItems.Item(0).ImageKey = "folder" Then
+                    FtpConnection1.DeleteDirectory(pth & listRemote.SelectedItems.Item(0).Text)
+                ElseIf listRemote.SelectedItems.Item(0).ImageKey = "doc" Then
+                    FtpConnection1.DeleteFile(pth & listRemote.SelectedItems.Item(0).Text)
+                End If
+            Catch ex As System.Exception
+                MessageBox.Show(Me, ex.Message, "FTP Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
             remoteRefreshMenuItem.PerformClick()
             Me.Cursor = Cursors.Default
         End If
@@ -469,7 +502,7 @@ Public Class frmMain
             For i = 1 To Me.ListBox1.Items.Count
                 ListBox1.SelectedIndex = i - 1
                 Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(",")
+                Dim q() As String = r.Split(vbNullChar)
                 listRemote.Items.Add(q(0))
                 listRemote.Items(i).ImageKey = "folder"
             Next
@@ -479,21 +512,21 @@ Public Class frmMain
                 If fi.Dir = False Then
                     ' This pass records only name, size and modified time, so after a refresh the
                     ' Permissions and Owner columns stay empty.
-                    ListBox1.Items.Add(fi.Name & "," & fi.Size & "," & fi.LastModified)
+                    ListBox1.Items.Add(fi.Name & vbNullChar & fi.Size & vbNullChar & fi.LastModified)
                 End If
             Next
 
             For i = 0 To Me.ListBox1.Items.Count - 1
                 ListBox1.SelectedIndex = i
                 Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(",")
+                Dim q() As String = r.Split(vbNullChar)
                 listRemote.Items.Add(q(0))
                 listRemote.Items.Item(i + ic).SubItems.Add(q(1))
                 listRemote.Items.Item(i + ic).SubItems.Add(q(2))
                 listRemote.Items.Item(i + ic).ImageKey = "doc"
             Next
-        Catch
-
+        Catch ex As System.Exception
+            MessageBox.Show(Me, ex.Message, "FTP Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
         Me.Cursor = Cursors.Default
     End Sub

@@ -76,8 +76,12 @@ Public Class FTPConnection
         client.SetWorkingDirectory(If(cwd.LastIndexOf("/"c) > 0, cwd.Substring(0, cwd.LastIndexOf("/"c)), "/"))
     End Sub
 
+    ' FluentFTP answers a local file that cannot be read, such as a folder, with a status, not an
+    ' exception.
     Public Sub UploadFile(ByVal localPath As String, ByVal remoteFile As String)
-        client.UploadFile(localPath, remoteFile, FtpRemoteExists.Overwrite)
+        If client.UploadFile(localPath, remoteFile, FtpRemoteExists.Overwrite) = FtpStatus.Failed Then
+            Throw New Exceptions.FtpException("Upload of " & localPath & " failed.")
+        End If
     End Sub
 
     Public Sub DownloadFile(ByVal localPath As String, ByVal remoteFile As String)

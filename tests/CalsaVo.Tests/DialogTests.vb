@@ -34,5 +34,15 @@ Public Class DialogTests
         Assert.True(File.Exists(Path.Combine(FtpRoot, name & ".new")))
         Assert.Contains(name & ".new", Names(form.listRemote))
         Assert.DoesNotContain(name & ".txt", Names(form.listRemote))
+        ' A rename that the server refuses, here of a file gone by now, is reported.
+        File.Delete(Path.Combine(FtpRoot, name & ".new"))
+        Pick(form.listRemote, name & ".new")
+        Dim refused As String() = Nothing
+        Answer(Of frmRename)(Sub(dialog)
+                                 refused = AnswerMessage(DialogResult.OK)
+                                 dialog.btnOK.PerformClick()
+                             End Sub)
+        form.remoteRenameMenuItem.PerformClick()
+        Assert.Equal("FTP Error", refused(0))
     End Sub
 End Class

@@ -24,6 +24,12 @@ Public Class LocalPaneTests
         Assert.Equal({"Up"}, Names(form.listLocal))
         DoubleClick(form.listLocal, "Up")
         Assert.Equal({"Up", "sub", "a.txt"}, Names(form.listLocal))
+        ' A folder that can no longer be read is reported, and the pane stays where it was.
+        Directory.Delete(Path.Combine(dir, "sub"))
+        Dim seen = AnswerMessage(DialogResult.OK)
+        DoubleClick(form.listLocal, "sub")
+        Assert.NotNull(seen(1))
+        Assert.Equal({"Up", "a.txt"}, Names(form.listLocal))
     End Sub
 
     <Fact>
@@ -47,6 +53,14 @@ Public Class LocalPaneTests
         Pick(form.listLocal, "b.txt")
         form.localDeleteMenuItem.PerformClick()
         Assert.Empty(Directory.GetFileSystemEntries(dir))
+        ' A delete that fails, here of a folder gone since the listing, is reported.
+        Directory.CreateDirectory(Path.Combine(dir, "gone"))
+        form.localRefreshMenuItem.PerformClick()
+        Directory.Delete(Path.Combine(dir, "gone"))
+        Dim seen = AnswerMessage(DialogResult.OK)
+        Pick(form.listLocal, "gone")
+        form.localDeleteMenuItem.PerformClick()
+        Assert.NotNull(seen(1))
         File.WriteAllText(Path.Combine(dir, "c.txt"), "")
         form.localRefreshMenuItem.PerformClick()
         Assert.Equal({"Up", "c.txt"}, Names(form.listLocal))

@@ -5,8 +5,9 @@ Public Class RemotePaneTests
 
     <Fact>
     Public Sub ConnectListsUpThenFoldersThenFiles()
-        Directory.CreateDirectory(Path.Combine(FtpRoot, name & "-dir"))
+        Directory.CreateDirectory(Path.Combine(FtpRoot, name & ",dir"))
         File.WriteAllText(Path.Combine(FtpRoot, name & ".txt"), "hello")
+        File.WriteAllText(Path.Combine(FtpRoot, name & ",b.txt"), "ab")
         Connect(form)
         Assert.True(form.FtpConnection1.IsConnected)
         Assert.False(form.Label5.Visible)
@@ -20,6 +21,9 @@ Public Class RemotePaneTests
         Assert.Equal(File.GetLastWriteTimeUtc(Path.Combine(FtpRoot, name & ".txt")).ToString("yyyy-MM-dd HH:mm"), Date.Parse(row.SubItems(2).Text).ToString("yyyy-MM-dd HH:mm"))
         Assert.Matches("^-rw", row.SubItems(3).Text)
         Assert.NotEqual("", row.SubItems(4).Text)
+        ' A comma in a name stays in the name and shifts no column.
+        Assert.Equal("folder", rows.First(Function(r) r.Text = name & ",dir").ImageKey)
+        Assert.Equal("2", rows.First(Function(r) r.Text = name & ",b.txt").SubItems(1).Text)
     End Sub
 
     <Fact>
@@ -40,6 +44,8 @@ Public Class RemotePaneTests
         Directory.CreateDirectory(Path.Combine(FtpRoot, name))
         File.WriteAllText(Path.Combine(FtpRoot, name, "inner.txt"), "")
         Connect(form)
+        ' Up at the root stays at the root.
+        DoubleClick(form.listRemote, "Up")
         DoubleClick(form.listRemote, name)
         Assert.Equal({"Up", "inner.txt"}, Names(form.listRemote))
         DoubleClick(form.listRemote, "Up")
@@ -60,6 +66,11 @@ Public Class RemotePaneTests
         form.btnUpload.PerformClick()
         Assert.Equal("data", File.ReadAllText(Path.Combine(FtpRoot, name, "up.txt")))
         Assert.Equal({"Up", "sub", "up.txt"}, Names(form.listRemote))
+        Pick(form.listLocal, "Up")
+        Dim seen = AnswerMessage(DialogResult.OK)
+        form.btnUpload.PerformClick()
+        Assert.Equal("FTP Error", seen(0))
+        Assert.Equal(Cursors.Default, form.Cursor)
     End Sub
 
     <Fact>
@@ -71,6 +82,12 @@ Public Class RemotePaneTests
         Pick(form.listRemote, name & ".txt")
         form.btnDownload.PerformClick()
         Assert.Equal("remote", File.ReadAllText(Path.Combine(dir, name & ".txt")))
+        Assert.Equal({"Up", name & ".txt"}, Names(form.listLocal))
+        Pick(form.listRemote, "Up")
+        Dim seen = AnswerMessage(DialogResult.OK)
+        form.btnDownload.PerformClick()
+        Assert.Equal("FTP Error", seen(0))
+        Assert.Equal(Cursors.Default, form.Cursor)
         Assert.Equal({"Up", name & ".txt"}, Names(form.listLocal))
     End Sub
 
@@ -108,6 +125,16 @@ Public Class RemotePaneTests
         Assert.False(Directory.Exists(Path.Combine(FtpRoot, name)))
         Assert.DoesNotContain(name, Names(form.listRemote))
         Assert.DoesNotContain(name & ".txt", Names(form.listRemote))
+        ' A file that is gone from the server by now is refused.
+        File.WriteAllText(Path.Combine(FtpRoot, name & ".txt"), "")
+        form.remoteRefreshMenuItem.PerformClick()
+        File.Delete(Path.Combine(FtpRoot, name & ".txt"))
+        Pick(form.listRemote, name & ".txt")
+        AnswerMessage(DialogResult.Yes)
+        Dim refused = AnswerMessage(DialogResult.OK)
+        form.remoteDeleteMenuItem.PerformClick()
+        Assert.Equal("FTP Error", refused(0))
+        Assert.Equal(Cursors.Default, form.Cursor)
     End Sub
 
     <Fact>
