@@ -117,6 +117,8 @@ Public Class frmMain
             End If
 
             FtpConnection1.Connect()
+            ' A new session starts in the login folder, so the listing starts there too.
+            pth = "/"
 
 
             'Get The Direcotries

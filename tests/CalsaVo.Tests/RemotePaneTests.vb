@@ -147,12 +147,16 @@ Public Class RemotePaneTests
 
     <Fact>
     Public Sub DisconnectAndClosingTheWindowEndTheSession()
+        Directory.CreateDirectory(Path.Combine(FtpRoot, name))
         Connect(form)
+        DoubleClick(form.listRemote, name)
         form.btnDisconnect.PerformClick()
         Assert.False(form.FtpConnection1.IsConnected)
         Assert.Empty(form.listRemote.Items)
         Assert.True(form.Label5.Visible)
+        ' A new session lists the login folder, where it is.
         Connect(form)
+        Assert.Contains(name, Names(form.listRemote))
         Dim connection = form.FtpConnection1
         form.Close()
         Assert.False(connection.IsConnected)
