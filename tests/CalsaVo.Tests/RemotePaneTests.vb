@@ -130,8 +130,11 @@ Public Class RemotePaneTests
         form.remoteRefreshMenuItem.PerformClick()
         File.Delete(Path.Combine(FtpRoot, name & ".txt"))
         Pick(form.listRemote, name & ".txt")
-        AnswerMessage(DialogResult.Yes)
-        Dim refused = AnswerMessage(DialogResult.OK)
+        Dim refused As String() = Nothing
+        Answer(Of Form)(Sub(box)
+                            refused = AnswerMessage(DialogResult.OK)
+                            box.DialogResult = DialogResult.Yes
+                        End Sub)
         form.remoteDeleteMenuItem.PerformClick()
         Assert.Equal("FTP Error", refused(0))
         Assert.Equal(Cursors.Default, form.Cursor)
