@@ -65,7 +65,7 @@ Public Class frmMain
         Next
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim dInfo As DriveInfo
             For Each dInfo In DriveInfo.GetDrives()
