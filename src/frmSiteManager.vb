@@ -40,7 +40,7 @@ Public Class frmSiteManager
 #End Region
 
 #Region "Connect"
-    Private Sub btnconnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConnect.Click
+    Private Sub btnConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConnect.Click
         frmMain.txtHost.Text = txtHost.Text
         frmMain.txtLogin.Text = txtUser.Text
         frmMain.txtPass.Text = txtPass.Text
