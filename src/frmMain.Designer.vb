@@ -422,7 +422,7 @@ Partial Class frmMain
         'remoteMenu
         '
         Me.remoteMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.remoteNewDirectoryMenuItem, Me.remoteRenameMenuItem, Me.remoteDeleteMenuItem, Me.ToolStripSeparator1, Me.remoteRefreshMenuItem})
-        Me.remoteMenu.Name = "localMenu"
+        Me.remoteMenu.Name = "remoteMenu"
         Me.remoteMenu.Size = New System.Drawing.Size(150, 98)
         '
         'remoteNewDirectoryMenuItem
