@@ -136,16 +136,15 @@ Public Class frmMain
             Dim i As Integer = 0
             For i = 1 To Me.ListBox1.Items.Count
                 ListBox1.SelectedIndex = i - 1
-                Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(vbNullChar)
-                listRemote.Items.Add(q(0))
+                Dim fields() As String = ListBox1.SelectedItem.ToString.Split(vbNullChar)
+                listRemote.Items.Add(fields(0))
                 listRemote.Items(i).ImageKey = "folder"
             Next
             Try
                 ' This is the index of the first file row in listRemote: the Up row at 0, then the
                 ' folders. With 3 folders, the folders sit at 1 to 3 and the first file at 4 = 3 +
                 ' 1.
-                Dim ic As Integer = ListBox1.Items.Count + 1
+                Dim firstFileIndex As Integer = ListBox1.Items.Count + 1
                 ListBox1.Items.Clear()
                 For Each fi As EnterpriseDT.Net.Ftp.FTPFile In FtpConnection1.GetFileInfos(pth)
                     If fi.Dir = False Then
@@ -156,14 +155,13 @@ Public Class frmMain
 
                 For i = 0 To Me.ListBox1.Items.Count - 1
                     ListBox1.SelectedIndex = i
-                    Dim r As String = (ListBox1.SelectedItem.ToString)
-                    Dim q() As String = r.Split(vbNullChar)
-                    listRemote.Items.Add(q(0))
-                    listRemote.Items.Item(i + ic).SubItems.Add(q(1))
-                    listRemote.Items.Item(i + ic).SubItems.Add(q(2))
-                    listRemote.Items.Item(i + ic).SubItems.Add(q(3))
-                    listRemote.Items.Item(i + ic).SubItems.Add(q(4))
-                    listRemote.Items.Item(i + ic).ImageKey = "doc"
+                    Dim fields() As String = ListBox1.SelectedItem.ToString.Split(vbNullChar)
+                    listRemote.Items.Add(fields(0))
+                    listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(1))
+                    listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(2))
+                    listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(3))
+                    listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(4))
+                    listRemote.Items.Item(i + firstFileIndex).ImageKey = "doc"
                 Next
             Catch ex As System.Exception
                 MessageBox.Show(Me, ex.Message, "FTP Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -370,12 +368,11 @@ Public Class frmMain
             Dim i As Integer = 0
             For i = 1 To Me.ListBox1.Items.Count
                 ListBox1.SelectedIndex = i - 1
-                Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(vbNullChar)
-                listRemote.Items.Add(q(0))
+                Dim fields() As String = ListBox1.SelectedItem.ToString.Split(vbNullChar)
+                listRemote.Items.Add(fields(0))
                 listRemote.Items(i).ImageKey = "folder"
             Next
-            Dim ic As Integer = ListBox1.Items.Count + 1
+            Dim firstFileIndex As Integer = ListBox1.Items.Count + 1
             ListBox1.Items.Clear()
             For Each fi As EnterpriseDT.Net.Ftp.FTPFile In FtpConnection1.GetFileInfos(pth)
                 If fi.Dir = False Then
@@ -385,14 +382,13 @@ Public Class frmMain
 
             For i = 0 To Me.ListBox1.Items.Count - 1
                 ListBox1.SelectedIndex = i
-                Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(vbNullChar)
-                listRemote.Items.Add(q(0))
-                listRemote.Items.Item(i + ic).SubItems.Add(q(1))
-                listRemote.Items.Item(i + ic).SubItems.Add(q(2))
-                listRemote.Items.Item(i + ic).SubItems.Add(q(3))
-                listRemote.Items.Item(i + ic).SubItems.Add(q(4))
-                listRemote.Items.Item(i + ic).ImageKey = "doc"
+                Dim fields() As String = ListBox1.SelectedItem.ToString.Split(vbNullChar)
+                listRemote.Items.Add(fields(0))
+                listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(1))
+                listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(2))
+                listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(3))
+                listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(4))
+                listRemote.Items.Item(i + firstFileIndex).ImageKey = "doc"
             Next
         Catch
 
@@ -503,12 +499,11 @@ Public Class frmMain
             Dim i As Integer = 0
             For i = 1 To Me.ListBox1.Items.Count
                 ListBox1.SelectedIndex = i - 1
-                Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(vbNullChar)
-                listRemote.Items.Add(q(0))
+                Dim fields() As String = ListBox1.SelectedItem.ToString.Split(vbNullChar)
+                listRemote.Items.Add(fields(0))
                 listRemote.Items(i).ImageKey = "folder"
             Next
-            Dim ic As Integer = ListBox1.Items.Count + 1
+            Dim firstFileIndex As Integer = ListBox1.Items.Count + 1
             ListBox1.Items.Clear()
             For Each fi As EnterpriseDT.Net.Ftp.FTPFile In FtpConnection1.GetFileInfos(pth)
                 If fi.Dir = False Then
@@ -520,12 +515,11 @@ Public Class frmMain
 
             For i = 0 To Me.ListBox1.Items.Count - 1
                 ListBox1.SelectedIndex = i
-                Dim r As String = (ListBox1.SelectedItem.ToString)
-                Dim q() As String = r.Split(vbNullChar)
-                listRemote.Items.Add(q(0))
-                listRemote.Items.Item(i + ic).SubItems.Add(q(1))
-                listRemote.Items.Item(i + ic).SubItems.Add(q(2))
-                listRemote.Items.Item(i + ic).ImageKey = "doc"
+                Dim fields() As String = ListBox1.SelectedItem.ToString.Split(vbNullChar)
+                listRemote.Items.Add(fields(0))
+                listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(1))
+                listRemote.Items.Item(i + firstFileIndex).SubItems.Add(fields(2))
+                listRemote.Items.Item(i + firstFileIndex).ImageKey = "doc"
             Next
         Catch ex As System.Exception
             MessageBox.Show(Me, ex.Message, "FTP Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
