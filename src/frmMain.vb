@@ -121,7 +121,7 @@ Public Class frmMain
             pth = "/"
 
 
-            'Get The Direcotries
+            'Get the directories
             ListBox1.Items.Clear()
             For Each fi As EnterpriseDT.Net.Ftp.FTPFile In FtpConnection1.GetFileInfos(pth)
                 If fi.Dir = True Then
@@ -353,7 +353,7 @@ Public Class frmMain
                 pth = newPath
             End If
 
-            'Get The Direcotries
+            'Get the directories
             ListBox1.Items.Clear()
             For Each fi As EnterpriseDT.Net.Ftp.FTPFile In FtpConnection1.GetFileInfos(pth)
                 If fi.Dir = True Then
@@ -484,7 +484,7 @@ Public Class frmMain
     Private Sub remoteRefreshMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles remoteRefreshMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Try
-            'Get The Direcotries
+            'Get the directories
             ListBox1.Items.Clear()
             For Each fi As EnterpriseDT.Net.Ftp.FTPFile In FtpConnection1.GetFileInfos(pth)
                 If fi.Dir = True Then
