@@ -22,18 +22,18 @@ Public Class frmSiteManager
             Dim i As Integer = 0
             For i = 0 To ListBox2.Items.Count - 1
                 ListBox2.SelectedIndex = i
-                Dim tempholder As String = ListBox2.SelectedItem.ToString()
-                Dim newarray() As String = tempholder.Split("‡".ToCharArray)
-                ListBox1.Items.Add(newarray(0))
+                Dim siteLine As String = ListBox2.SelectedItem.ToString()
+                Dim siteFields() As String = siteLine.Split("‡".ToCharArray)
+                ListBox1.Items.Add(siteFields(0))
             Next
             ListBox1.SelectedIndex = 0
             ListBox2.SelectedIndex = 0
-            Dim tempholder2 As String = ListBox2.SelectedItem.ToString()
-            Dim newarray2() As String = tempholder2.Split("‡".ToCharArray)
-            txtHost.Text = newarray2(0)
-            txtUser.Text = newarray2(1)
-            txtPass.Text = newarray2(2)
-            txtPort.Text = newarray2(3)
+            Dim firstSiteLine As String = ListBox2.SelectedItem.ToString()
+            Dim firstSiteFields() As String = firstSiteLine.Split("‡".ToCharArray)
+            txtHost.Text = firstSiteFields(0)
+            txtUser.Text = firstSiteFields(1)
+            txtPass.Text = firstSiteFields(2)
+            txtPort.Text = firstSiteFields(3)
         Catch exc As Exception
         End Try
     End Sub
@@ -59,12 +59,12 @@ Public Class frmSiteManager
 #Region "ListBox1_SelectedIndexChanged"
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         ListBox2.SelectedIndex = ListBox1.SelectedIndex
-        Dim tempholder As String = ListBox2.SelectedItem.ToString()
-        Dim newarray() As String = tempholder.Split("‡".ToCharArray)
-        txtHost.Text = newarray(0)
-        txtUser.Text = newarray(1)
-        txtPass.Text = newarray(2)
-        txtPort.Text = newarray(3)
+        Dim siteLine As String = ListBox2.SelectedItem.ToString()
+        Dim siteFields() As String = siteLine.Split("‡".ToCharArray)
+        txtHost.Text = siteFields(0)
+        txtUser.Text = siteFields(1)
+        txtPass.Text = siteFields(2)
+        txtPort.Text = siteFields(3)
     End Sub
 #End Region
 
